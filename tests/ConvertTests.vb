@@ -1,7 +1,7 @@
 Public Class ConvertTests
     Implements IDisposable
 
-    Private Shared ReadOnly ShiftJis As Text.Encoding = Text.Encoding.GetEncoding("shift_jis")
+    Private Const Keyword As String = "鍵"
     Private ReadOnly folder As String = NewFolder()
     Private ReadOnly inputPath As String = IO.Path.Combine(folder, "in.csv")
     Private ReadOnly outputPath As String = IO.Path.Combine(folder, "out.csv")
@@ -11,10 +11,10 @@ Public Class ConvertTests
     End Sub
 
     Private Shared Function Digest(algorithm As HashAlgorithm, value As String) As String
-        Return String.Concat(algorithm.ComputeHash(Text.Encoding.UTF8.GetBytes(value & "鍵")).Select(Function(b) b.ToString("x2")))
+        Return String.Concat(algorithm.ComputeHash(Text.Encoding.UTF8.GetBytes(value & Keyword)).Select(Function(b) b.ToString("x2")))
     End Function
 
-    ''' <summary>Converts input with the keyword 鍵 and returns the messages shown.</summary>
+    ''' <summary>Converts input with Keyword and returns the messages shown.</summary>
     Private Function Convert(input As IEnumerable(Of String), fields As String, Optional setup As Action(Of HashConv.Form1) = Nothing) As List(Of String)
         IO.File.WriteAllLines(inputPath, input, ShiftJis)
         Dim texts As List(Of String) = Nothing
@@ -22,7 +22,7 @@ Public Class ConvertTests
                        main.TB20.Text = inputPath
                        main.TB21.Text = outputPath
                        main.TB10.Text = fields
-                       main.TB11.Text = "鍵"
+                       main.TB11.Text = Keyword
                        setup?.Invoke(main)
                        texts = Messages(Sub() main.Bt01.PerformClick())
                    End Sub)

@@ -2,6 +2,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Module Driver
+    Friend ReadOnly ShiftJis As Text.Encoding = Text.Encoding.GetEncoding("shift_jis")
+
     ''' <summary>
     ''' Runs the program from its entry point on a thread of its own, calls script with the main
     ''' window once it shows, then closes it. A failure in script fails the test.
@@ -15,10 +17,10 @@ Module Driver
                     Sub()
                         If Application.OpenForms.Count = 0 Then Exit Sub
                         timer.Stop()
-                        Dim main = CType(Application.OpenForms(0), HashConv.Form1)
+                        Dim main = Application.OpenForms(0)
                         Try
                             failure = Nothing
-                            script(main)
+                            script(CType(main, HashConv.Form1))
                         Catch ex As Exception
                             failure = ex
                         End Try

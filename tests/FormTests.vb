@@ -53,8 +53,7 @@ Public Class FormTests
     <Theory, InlineData(False, ","), InlineData(True, vbTab)>
     Public Sub HeaderPickerWritesCheckedPositions(tabSeparated As Boolean, delimiter As String)
         Dim source = IO.Path.Combine(folder, "header.csv")
-        IO.File.WriteAllLines(source, {String.Join(delimiter, {"名前", "住所", "電話"}), String.Join(delimiter, {"a", "b", "c"})},
-                              Text.Encoding.GetEncoding("shift_jis"))
+        IO.File.WriteAllLines(source, {String.Join(delimiter, {"名前", "住所", "電話"}), String.Join(delimiter, {"a", "b", "c"})}, ShiftJis)
         RunProgram(Sub(main)
                        main.TB20.Text = source
                        main.CheckBox3.Checked = tabSeparated
