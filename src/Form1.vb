@@ -54,89 +54,93 @@ Public Class Form1
         Dim sw1 As New Stopwatch
         Dim sw2 As New Stopwatch
         sw2.Start()
+        Try
 
-        'PW文字列生成===================================
-        Dim strPW As String = Me.TB11.Text
+            'PW文字列生成===================================
+            Dim strPW As String = Me.TB11.Text
 
-        '生成インスタンス宣言===========================
-        objUTF8 = CreateObject("System.Text.UTF8Encoding")
-        ' Cb02 is a drop-down list of exactly these two names, and Load selects index 0, so SHA1
-        ' is the default.
-        If Kind = "SHA1" Then
-            objSHA = CreateObject("System.Security.Cryptography.SHA1Managed")
-        ElseIf Kind = "SHA256" Then
-            objSHA = CreateObject("System.Security.Cryptography.SHA256Managed")
-        End If
-
-
-        '書出(TYPE=ヘッダー)============================
-        Dim DELIMMITER As String
-        ' The same delimiter splits input and joins output, so the output keeps the input format.
-        If Me.CheckBox3.Checked = True Then
-            DELIMMITER = vbTab
-        Else
-            DELIMMITER = ","
-        End If
-        ' When checked, the first line is copied unhashed. When unchecked, it is hashed like any
-        ' data line.
-        If Me.CheckBox1.Checked = True Then
-            strLine = SR.ReadLine()
-            SW.WriteLine(strLine)
-        End If
-        '書出(TYPE=明細)================================
-        Do While SR.Peek() > -1
-            strLine = SR.ReadLine()
-            Dim strArr As String() = strLine.Split(DELIMMITER)
-            Debug.Print(String.Join(",", strArr))
-
-            ' sw1 is never reset, so each printed time is cumulative across lines.
-            sw1.Start()
-            sw1.Stop()
-            Debug.Print("1:" & sw1.ElapsedMilliseconds)
-
-            '変換対象なら変換を行う=====================
-            sw1.Start()
-            For i = 0 To UBound(FieldParamArr)
-                ' Field numbers are 1-based, so "1,3" hashes columns 0 and 2. A non-numeric entry
-                ' or a number past the line's last field throws.
-                Dim n As Long = CDbl(FieldParamArr(i)) - 1
-                ' The keyword goes after the value, so equal values with the same keyword give
-                ' equal hashes in every run. Changing the keyword or this order changes every
-                ' output.
-                strArr(n) = SHA_CNV(strArr(n) & strPW)
-            Next
-            sw1.Stop()
-            Debug.Print("2:" & sw1.ElapsedMilliseconds)
-
-            sw1.Start()
-            sw1.Stop()
-            Debug.Print("3:" & sw1.ElapsedMilliseconds)
-
-            sw1.Start()
-            SW.WriteLine(String.Join(DELIMMITER, strArr))
-
-            '件数カウント＆制限超え時中止
-            Cnt = Cnt + 1
-            ' The count is raised after the write, so at most 100 data lines are written. The
-            ' header line is never counted.
-            If Cnt >= 100 Then
-                MsgBox("試用版の上限件数を超えましたので、処理を中断します。" & vbCrLf & vbCrLf & _
-                       "製品版では件数に制限なく、処理が可能となります。", MsgBoxStyle.OkOnly + _
-                       MsgBoxStyle.Exclamation, " おしらせ")
-                ' Leaving the loop still reaches the closes below, so the output file keeps the
-                ' lines written so far.
-                Exit Do
+            '生成インスタンス宣言===========================
+            objUTF8 = CreateObject("System.Text.UTF8Encoding")
+            ' Cb02 is a drop-down list of exactly these two names, and Load selects index 0, so SHA1
+            ' is the default.
+            If Kind = "SHA1" Then
+                objSHA = CreateObject("System.Security.Cryptography.SHA1Managed")
+            ElseIf Kind = "SHA256" Then
+                objSHA = CreateObject("System.Security.Cryptography.SHA256Managed")
             End If
-            sw1.Stop()
-            Debug.Print("4:" & sw1.ElapsedMilliseconds)
 
-        Loop
-        sw1.Start()
-        'ファイルクローズ==================================
-        SW.Close()
-        sw1.Stop()
-        Debug.Print("5:" & sw1.ElapsedMilliseconds)
-        SR.Close()
+
+            '書出(TYPE=ヘッダー)============================
+            Dim DELIMMITER As String
+            ' The same delimiter splits input and joins output, so the output keeps the input format.
+            If Me.CheckBox3.Checked = True Then
+                DELIMMITER = vbTab
+            Else
+                DELIMMITER = ","
+            End If
+            ' When checked, the first line is copied unhashed. When unchecked, it is hashed like any
+            ' data line.
+            If Me.CheckBox1.Checked = True Then
+                strLine = SR.ReadLine()
+                SW.WriteLine(strLine)
+            End If
+            '書出(TYPE=明細)================================
+            Do While SR.Peek() > -1
+                strLine = SR.ReadLine()
+                Dim strArr As String() = strLine.Split(DELIMMITER)
+                Debug.Print(String.Join(",", strArr))
+
+                ' sw1 is never reset, so each printed time is cumulative across lines.
+                sw1.Start()
+                sw1.Stop()
+                Debug.Print("1:" & sw1.ElapsedMilliseconds)
+
+                '変換対象なら変換を行う=====================
+                sw1.Start()
+                For i = 0 To UBound(FieldParamArr)
+                    ' Field numbers are 1-based, so "1,3" hashes columns 0 and 2. A non-numeric entry
+                    ' or a number past the line's last field throws; Finally still closes both files,
+                    ' so the lines written before it stay.
+                    Dim n As Long = CDbl(FieldParamArr(i)) - 1
+                    ' The keyword goes after the value, so equal values with the same keyword give
+                    ' equal hashes in every run. Changing the keyword or this order changes every
+                    ' output.
+                    strArr(n) = SHA_CNV(strArr(n) & strPW)
+                Next
+                sw1.Stop()
+                Debug.Print("2:" & sw1.ElapsedMilliseconds)
+
+                sw1.Start()
+                sw1.Stop()
+                Debug.Print("3:" & sw1.ElapsedMilliseconds)
+
+                sw1.Start()
+                SW.WriteLine(String.Join(DELIMMITER, strArr))
+
+                '件数カウント＆制限超え時中止
+                Cnt = Cnt + 1
+                ' The count is raised after the write, so at most 100 data lines are written. The
+                ' header line is never counted.
+                If Cnt >= 100 Then
+                    MsgBox("試用版の上限件数を超えましたので、処理を中断します。" & vbCrLf & vbCrLf & _
+                           "製品版では件数に制限なく、処理が可能となります。", MsgBoxStyle.OkOnly + _
+                           MsgBoxStyle.Exclamation, " おしらせ")
+                    ' Leaving the loop still reaches the closes below, so the output file keeps the
+                    ' lines written so far.
+                    Exit Do
+                End If
+                sw1.Stop()
+                Debug.Print("4:" & sw1.ElapsedMilliseconds)
+
+            Loop
+        Finally
+            sw1.Start()
+            'ファイルクローズ==================================
+            SW.Close()
+            sw1.Stop()
+            Debug.Print("5:" & sw1.ElapsedMilliseconds)
+            SR.Close()
+        End Try
         sw2.Stop()
         Debug.Print("6:" & sw2.ElapsedMilliseconds)
         '完了報告=========================================

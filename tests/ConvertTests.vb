@@ -57,6 +57,15 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub ConvertFailingOnShortLineKeepsLinesWrittenBefore()
+        Assert.Throws(Of IndexOutOfRangeException)(
+            Sub() Convert({"名前,電話", "山田,0312345678", "鈴木"}, "2", Sub(main) main.CheckBox1.Checked = True))
+        Using sha As New SHA1Managed
+            Assert.Equal({"名前,電話", "山田," & Digest(sha, "0312345678")}, IO.File.ReadAllLines(outputPath, ShiftJis))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConvertWithoutFieldsSaysSoAndWritesNothing()
         Assert.Equal({"変換フィールドが未指定です。"}, Convert({"a,b"}, ""))
         Assert.False(IO.File.Exists(outputPath))
