@@ -15,8 +15,10 @@ Public Class Form2
         Dim sjisEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("shift_jis")
         Dim DATA() As String
         DATA = TF.ReadFields()
+        TF.Close()
 
-        ListBox1.Items.AddRange(DATA)
+        ' An empty file has no header line, so ReadFields gives Nothing and the list stays empty.
+        If DATA IsNot Nothing Then ListBox1.Items.AddRange(DATA)
 
     End Sub
 
