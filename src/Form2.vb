@@ -12,7 +12,6 @@ Public Class Form2
             'カンマ
             TF.Delimiters = {","}
         End If
-        Dim sjisEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("shift_jis")
         Dim DATA() As String
         DATA = TF.ReadFields()
         TF.Close()
@@ -23,7 +22,7 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim i As Integer, c As Integer = 0
+        Dim i As Integer
         Dim r As String = ""
         For i = 0 To ListBox1.Items.Count - 1
             If ListBox1.GetItemChecked(i) = True Then
