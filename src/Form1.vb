@@ -144,7 +144,7 @@ Public Class Form1
         sw2.Stop()
         Debug.Print("6:" & sw2.ElapsedMilliseconds)
         '完了報告=========================================
-        MsgBox(Cnt & " レコードの処理を完了しました", 0 + MsgBoxStyle.Information, "正常終了")
+        MsgBox(Cnt & " レコードの処理を完了しました", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "正常終了")
     End Sub
 
     '1-1. 設定パターンは保存と読込=======================================================================================
