@@ -230,8 +230,7 @@ Public Class Form1
             strOUT = strOUT & Strings.Right("0" & Hex(bytesOUT(c)), 2)
         Next
 
-        SHA_CNV = LCase(strOUT)
-        Return SHA_CNV
+        Return LCase(strOUT)
     End Function
 
     '設定ファイル一覧取得
