@@ -4,7 +4,7 @@ Imports System.Xml.Serialization
 
 Public Class Form1
 
-    '3. 設定値の共有=============================================================================================
+    '設定値の共有=============================================================================================
 
     '共有変数
     Public appPath As String '実行パス
@@ -34,7 +34,7 @@ Public Class Form1
         End If
     End Sub
 
-    '2. 変換処理===============================================================================================
+    '変換処理===============================================================================================
     Private Sub BT01_Click_1(sender As Object, e As EventArgs) Handles Bt01.Click
         Dim FieldParamStr = Me.TB10.Text
         Dim FieldParamArr() As String = FieldParamStr.Split(",")
@@ -147,7 +147,7 @@ Public Class Form1
         MsgBox(Cnt & " レコードの処理を完了しました", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "正常終了")
     End Sub
 
-    '1-1. 設定パターンは保存と読込=======================================================================================
+    '設定パターンは保存と読込=======================================================================================
     Public Sub Cb01_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cb01.SelectedIndexChanged
         ' During Load the form is not yet visible, so list changes there do not overwrite the
         ' fields.
@@ -167,7 +167,7 @@ Public Class Form1
     End Sub
 
 
-    '1-2. 変換パラメータ============================================================================================
+    '変換パラメータ============================================================================================
 
 
     'ファイル参照処理====================================================================
@@ -216,7 +216,7 @@ Public Class Form1
     End Sub
 
 
-    '1-4. XMLファイル処理==========================================================================================
+    'XMLファイル処理==========================================================================================
     Private Function SHA_CNV(prm1 As String) As String
         Dim strOUT As String = ""
         Dim bytes As Byte(), bytesOUT As Byte()
